@@ -142,7 +142,7 @@ Partial Class Form1
         '
         Me.PictureBox13.AllowDrop = True
         Me.PictureBox13.Image = Global.sotu.My.Resources.Resources.o_r
-        Me.PictureBox13.Location = New System.Drawing.Point(81, 200)
+        Me.PictureBox13.Location = New System.Drawing.Point(522, 140)
         Me.PictureBox13.Name = "PictureBox13"
         Me.PictureBox13.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox13.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -154,7 +154,7 @@ Partial Class Form1
         '
         Me.PictureBox12.AllowDrop = True
         Me.PictureBox12.Image = Global.sotu.My.Resources.Resources.u_r
-        Me.PictureBox12.Location = New System.Drawing.Point(81, 121)
+        Me.PictureBox12.Location = New System.Drawing.Point(522, 74)
         Me.PictureBox12.Name = "PictureBox12"
         Me.PictureBox12.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox12.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -166,7 +166,7 @@ Partial Class Form1
         '
         Me.PictureBox11.AllowDrop = True
         Me.PictureBox11.Image = Global.sotu.My.Resources.Resources.i_r
-        Me.PictureBox11.Location = New System.Drawing.Point(81, 43)
+        Me.PictureBox11.Location = New System.Drawing.Point(522, 8)
         Me.PictureBox11.Name = "PictureBox11"
         Me.PictureBox11.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox11.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -178,18 +178,19 @@ Partial Class Form1
         '
         Me.PictureBox10.AllowDrop = True
         Me.PictureBox10.Image = Global.sotu.My.Resources.Resources.m_r
-        Me.PictureBox10.Location = New System.Drawing.Point(3, 200)
+        Me.PictureBox10.Location = New System.Drawing.Point(456, 140)
         Me.PictureBox10.Name = "PictureBox10"
         Me.PictureBox10.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox10.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
         Me.PictureBox10.TabIndex = 83
         Me.PictureBox10.TabStop = False
+        Me.PictureBox10.Tag = "r1"
         '
         'PictureBox9
         '
         Me.PictureBox9.AllowDrop = True
         Me.PictureBox9.Image = Global.sotu.My.Resources.Resources.e_r
-        Me.PictureBox9.Location = New System.Drawing.Point(3, 121)
+        Me.PictureBox9.Location = New System.Drawing.Point(456, 74)
         Me.PictureBox9.Name = "PictureBox9"
         Me.PictureBox9.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox9.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -201,7 +202,7 @@ Partial Class Form1
         '
         Me.PictureBox8.AllowDrop = True
         Me.PictureBox8.Image = Global.sotu.My.Resources.Resources.a_r
-        Me.PictureBox8.Location = New System.Drawing.Point(3, 43)
+        Me.PictureBox8.Location = New System.Drawing.Point(456, 8)
         Me.PictureBox8.Name = "PictureBox8"
         Me.PictureBox8.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox8.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -213,7 +214,7 @@ Partial Class Form1
         '
         Me.PictureBox7.AllowDrop = True
         Me.PictureBox7.Image = Global.sotu.My.Resources.Resources.o_l
-        Me.PictureBox7.Location = New System.Drawing.Point(159, 200)
+        Me.PictureBox7.Location = New System.Drawing.Point(390, 206)
         Me.PictureBox7.Name = "PictureBox7"
         Me.PictureBox7.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox7.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -225,7 +226,7 @@ Partial Class Form1
         '
         Me.PictureBox6.AllowDrop = True
         Me.PictureBox6.Image = Global.sotu.My.Resources.Resources.u_l
-        Me.PictureBox6.Location = New System.Drawing.Point(159, 121)
+        Me.PictureBox6.Location = New System.Drawing.Point(390, 140)
         Me.PictureBox6.Name = "PictureBox6"
         Me.PictureBox6.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox6.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -237,7 +238,7 @@ Partial Class Form1
         '
         Me.PictureBox5.AllowDrop = True
         Me.PictureBox5.Image = Global.sotu.My.Resources.Resources.i_l
-        Me.PictureBox5.Location = New System.Drawing.Point(159, 43)
+        Me.PictureBox5.Location = New System.Drawing.Point(390, 74)
         Me.PictureBox5.Name = "PictureBox5"
         Me.PictureBox5.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -249,17 +250,18 @@ Partial Class Form1
         '
         Me.PictureBox4.AllowDrop = True
         Me.PictureBox4.Image = Global.sotu.My.Resources.Resources.m_l
-        Me.PictureBox4.Location = New System.Drawing.Point(81, 200)
+        Me.PictureBox4.Location = New System.Drawing.Point(390, 8)
         Me.PictureBox4.Name = "PictureBox4"
         Me.PictureBox4.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox4.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
         Me.PictureBox4.TabIndex = 77
         Me.PictureBox4.TabStop = False
+        Me.PictureBox4.Tag = "l1"
         '
         'Box24
         '
         Me.Box24.AllowDrop = True
-        Me.Box24.Location = New System.Drawing.Point(159, 200)
+        Me.Box24.Location = New System.Drawing.Point(248, 248)
         Me.Box24.Name = "Box24"
         Me.Box24.Size = New System.Drawing.Size(60, 60)
         Me.Box24.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -269,7 +271,7 @@ Partial Class Form1
         'Box23
         '
         Me.Box23.AllowDrop = True
-        Me.Box23.Location = New System.Drawing.Point(81, 200)
+        Me.Box23.Location = New System.Drawing.Point(188, 248)
         Me.Box23.Name = "Box23"
         Me.Box23.Size = New System.Drawing.Size(60, 60)
         Me.Box23.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -279,7 +281,7 @@ Partial Class Form1
         'Box22
         '
         Me.Box22.AllowDrop = True
-        Me.Box22.Location = New System.Drawing.Point(3, 200)
+        Me.Box22.Location = New System.Drawing.Point(128, 248)
         Me.Box22.Name = "Box22"
         Me.Box22.Size = New System.Drawing.Size(60, 60)
         Me.Box22.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -289,7 +291,7 @@ Partial Class Form1
         'Box21
         '
         Me.Box21.AllowDrop = True
-        Me.Box21.Location = New System.Drawing.Point(159, 121)
+        Me.Box21.Location = New System.Drawing.Point(68, 248)
         Me.Box21.Name = "Box21"
         Me.Box21.Size = New System.Drawing.Size(60, 60)
         Me.Box21.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -299,7 +301,7 @@ Partial Class Form1
         'Box20
         '
         Me.Box20.AllowDrop = True
-        Me.Box20.Location = New System.Drawing.Point(81, 121)
+        Me.Box20.Location = New System.Drawing.Point(8, 248)
         Me.Box20.Name = "Box20"
         Me.Box20.Size = New System.Drawing.Size(60, 60)
         Me.Box20.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -309,7 +311,7 @@ Partial Class Form1
         'Box19
         '
         Me.Box19.AllowDrop = True
-        Me.Box19.Location = New System.Drawing.Point(3, 121)
+        Me.Box19.Location = New System.Drawing.Point(248, 188)
         Me.Box19.Name = "Box19"
         Me.Box19.Size = New System.Drawing.Size(60, 60)
         Me.Box19.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -319,7 +321,7 @@ Partial Class Form1
         'Box18
         '
         Me.Box18.AllowDrop = True
-        Me.Box18.Location = New System.Drawing.Point(159, 43)
+        Me.Box18.Location = New System.Drawing.Point(188, 188)
         Me.Box18.Name = "Box18"
         Me.Box18.Size = New System.Drawing.Size(60, 60)
         Me.Box18.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -329,7 +331,7 @@ Partial Class Form1
         'Box17
         '
         Me.Box17.AllowDrop = True
-        Me.Box17.Location = New System.Drawing.Point(81, 43)
+        Me.Box17.Location = New System.Drawing.Point(128, 188)
         Me.Box17.Name = "Box17"
         Me.Box17.Size = New System.Drawing.Size(60, 60)
         Me.Box17.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -339,7 +341,7 @@ Partial Class Form1
         'Box16
         '
         Me.Box16.AllowDrop = True
-        Me.Box16.Location = New System.Drawing.Point(3, 43)
+        Me.Box16.Location = New System.Drawing.Point(68, 188)
         Me.Box16.Name = "Box16"
         Me.Box16.Size = New System.Drawing.Size(60, 60)
         Me.Box16.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -349,7 +351,7 @@ Partial Class Form1
         'Box15
         '
         Me.Box15.AllowDrop = True
-        Me.Box15.Location = New System.Drawing.Point(81, 259)
+        Me.Box15.Location = New System.Drawing.Point(8, 188)
         Me.Box15.Name = "Box15"
         Me.Box15.Size = New System.Drawing.Size(60, 60)
         Me.Box15.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -359,7 +361,7 @@ Partial Class Form1
         'Box14
         '
         Me.Box14.AllowDrop = True
-        Me.Box14.Location = New System.Drawing.Point(3, 259)
+        Me.Box14.Location = New System.Drawing.Point(248, 128)
         Me.Box14.Name = "Box14"
         Me.Box14.Size = New System.Drawing.Size(60, 60)
         Me.Box14.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -369,7 +371,7 @@ Partial Class Form1
         'Box13
         '
         Me.Box13.AllowDrop = True
-        Me.Box13.Location = New System.Drawing.Point(159, 180)
+        Me.Box13.Location = New System.Drawing.Point(188, 128)
         Me.Box13.Name = "Box13"
         Me.Box13.Size = New System.Drawing.Size(60, 60)
         Me.Box13.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -379,7 +381,7 @@ Partial Class Form1
         'Box12
         '
         Me.Box12.AllowDrop = True
-        Me.Box12.Location = New System.Drawing.Point(81, 180)
+        Me.Box12.Location = New System.Drawing.Point(128, 128)
         Me.Box12.Name = "Box12"
         Me.Box12.Size = New System.Drawing.Size(60, 60)
         Me.Box12.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -389,7 +391,7 @@ Partial Class Form1
         'Box11
         '
         Me.Box11.AllowDrop = True
-        Me.Box11.Location = New System.Drawing.Point(3, 181)
+        Me.Box11.Location = New System.Drawing.Point(68, 128)
         Me.Box11.Name = "Box11"
         Me.Box11.Size = New System.Drawing.Size(60, 60)
         Me.Box11.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -399,7 +401,7 @@ Partial Class Form1
         'Box10
         '
         Me.Box10.AllowDrop = True
-        Me.Box10.Location = New System.Drawing.Point(159, 102)
+        Me.Box10.Location = New System.Drawing.Point(8, 128)
         Me.Box10.Name = "Box10"
         Me.Box10.Size = New System.Drawing.Size(60, 60)
         Me.Box10.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -409,7 +411,7 @@ Partial Class Form1
         'Box9
         '
         Me.Box9.AllowDrop = True
-        Me.Box9.Location = New System.Drawing.Point(81, 102)
+        Me.Box9.Location = New System.Drawing.Point(248, 68)
         Me.Box9.Name = "Box9"
         Me.Box9.Size = New System.Drawing.Size(60, 60)
         Me.Box9.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -419,7 +421,7 @@ Partial Class Form1
         'Box8
         '
         Me.Box8.AllowDrop = True
-        Me.Box8.Location = New System.Drawing.Point(3, 102)
+        Me.Box8.Location = New System.Drawing.Point(188, 68)
         Me.Box8.Name = "Box8"
         Me.Box8.Size = New System.Drawing.Size(60, 60)
         Me.Box8.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -429,7 +431,7 @@ Partial Class Form1
         'Box7
         '
         Me.Box7.AllowDrop = True
-        Me.Box7.Location = New System.Drawing.Point(159, 23)
+        Me.Box7.Location = New System.Drawing.Point(128, 68)
         Me.Box7.Name = "Box7"
         Me.Box7.Size = New System.Drawing.Size(60, 60)
         Me.Box7.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -439,7 +441,7 @@ Partial Class Form1
         'Box6
         '
         Me.Box6.AllowDrop = True
-        Me.Box6.Location = New System.Drawing.Point(81, 23)
+        Me.Box6.Location = New System.Drawing.Point(68, 68)
         Me.Box6.Name = "Box6"
         Me.Box6.Size = New System.Drawing.Size(60, 60)
         Me.Box6.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -449,7 +451,7 @@ Partial Class Form1
         'Box5
         '
         Me.Box5.AllowDrop = True
-        Me.Box5.Location = New System.Drawing.Point(3, 23)
+        Me.Box5.Location = New System.Drawing.Point(8, 68)
         Me.Box5.Name = "Box5"
         Me.Box5.Size = New System.Drawing.Size(60, 60)
         Me.Box5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -459,7 +461,7 @@ Partial Class Form1
         'Box4
         '
         Me.Box4.AllowDrop = True
-        Me.Box4.Location = New System.Drawing.Point(159, 259)
+        Me.Box4.Location = New System.Drawing.Point(248, 8)
         Me.Box4.Name = "Box4"
         Me.Box4.Size = New System.Drawing.Size(60, 60)
         Me.Box4.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -469,7 +471,7 @@ Partial Class Form1
         'Box3
         '
         Me.Box3.AllowDrop = True
-        Me.Box3.Location = New System.Drawing.Point(3, 279)
+        Me.Box3.Location = New System.Drawing.Point(188, 8)
         Me.Box3.Name = "Box3"
         Me.Box3.Size = New System.Drawing.Size(60, 60)
         Me.Box3.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -479,7 +481,7 @@ Partial Class Form1
         'Box2
         '
         Me.Box2.AllowDrop = True
-        Me.Box2.Location = New System.Drawing.Point(3, 279)
+        Me.Box2.Location = New System.Drawing.Point(128, 8)
         Me.Box2.Name = "Box2"
         Me.Box2.Size = New System.Drawing.Size(60, 60)
         Me.Box2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -490,7 +492,7 @@ Partial Class Form1
         '
         Me.Box1.AllowDrop = True
         Me.Box1.BackColor = System.Drawing.Color.Gray
-        Me.Box1.Location = New System.Drawing.Point(159, 83)
+        Me.Box1.Location = New System.Drawing.Point(68, 8)
         Me.Box1.Name = "Box1"
         Me.Box1.Size = New System.Drawing.Size(60, 60)
         Me.Box1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -500,7 +502,7 @@ Partial Class Form1
         'Box0
         '
         Me.Box0.AllowDrop = True
-        Me.Box0.Location = New System.Drawing.Point(81, 83)
+        Me.Box0.Location = New System.Drawing.Point(8, 8)
         Me.Box0.Name = "Box0"
         Me.Box0.Size = New System.Drawing.Size(60, 60)
         Me.Box0.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -509,7 +511,7 @@ Partial Class Form1
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(8, 344)
+        Me.Button1.Location = New System.Drawing.Point(112, 316)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(96, 32)
         Me.Button1.TabIndex = 51
@@ -519,7 +521,7 @@ Partial Class Form1
         '
         Me.PictureBox3.AllowDrop = True
         Me.PictureBox3.Image = Global.sotu.My.Resources.Resources.o_c
-        Me.PictureBox3.Location = New System.Drawing.Point(159, 121)
+        Me.PictureBox3.Location = New System.Drawing.Point(324, 140)
         Me.PictureBox3.Name = "PictureBox3"
         Me.PictureBox3.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox3.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -531,7 +533,7 @@ Partial Class Form1
         '
         Me.PictureBox2.AllowDrop = True
         Me.PictureBox2.Image = Global.sotu.My.Resources.Resources.u_c
-        Me.PictureBox2.Location = New System.Drawing.Point(81, 121)
+        Me.PictureBox2.Location = New System.Drawing.Point(324, 74)
         Me.PictureBox2.Name = "PictureBox2"
         Me.PictureBox2.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -543,7 +545,7 @@ Partial Class Form1
         '
         Me.PictureBox1.AllowDrop = True
         Me.PictureBox1.Image = Global.sotu.My.Resources.Resources.i_c
-        Me.PictureBox1.Location = New System.Drawing.Point(81, 43)
+        Me.PictureBox1.Location = New System.Drawing.Point(324, 8)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(60, 60)
         Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
@@ -553,17 +555,18 @@ Partial Class Form1
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(8, 368)
+        Me.Label1.Location = New System.Drawing.Point(8, 356)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(128, 24)
         Me.Label1.TabIndex = 50
         '
         'Button2
         '
-        Me.Button2.Location = New System.Drawing.Point(512, 8)
+        Me.Button2.Location = New System.Drawing.Point(216, 316)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(75, 32)
         Me.Button2.TabIndex = 53
+        Me.Button2.Text = "クリア"
         '
         'Timer1
         '
@@ -573,7 +576,7 @@ Partial Class Form1
         '
         'Button3
         '
-        Me.Button3.Location = New System.Drawing.Point(8, 312)
+        Me.Button3.Location = New System.Drawing.Point(8, 320)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(96, 23)
         Me.Button3.TabIndex = 54
@@ -582,7 +585,7 @@ Partial Class Form1
         'Form1
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
-        Me.ClientSize = New System.Drawing.Size(242, 402)
+        Me.ClientSize = New System.Drawing.Size(590, 388)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.PictureBox13)
