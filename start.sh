@@ -1,6 +1,6 @@
 #!/bin/sh
 # Builds sotu and starts it under Mono from its build output, the folder that holds help.htm.
-# The help menu runs "C:\Program Files\Internet Explorer\IEXPLORE.EXE <folder>\help.htm": Mono
+# The help menu runs "C:\Program Files\Internet Explorer\IEXPLORE.EXE "<folder>\help.htm"": Mono
 # looks for a program named "C:\Program" on PATH and then opens it as "C:/Program", so a
 # temporary folder on PATH holds the browser stand-in under both names.
 set -e

@@ -82,6 +82,7 @@ Public Class Form1
         If rslt = DialogResult.OK Then
             ms1 = f2.ms2
         End If
+        f2.Dispose()
 
     End Sub
 
@@ -185,6 +186,7 @@ Public Class Form1
             End If
 
         Next
+        pb2.Dispose()
     End Sub
 
     '動く時
@@ -225,12 +227,12 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Both timers share these fields. Running the test and the real run at the same time would
-    ''' make them overwrite each other's position and heading.
+    ''' Both timers share these fields, so neither button starts its run while the other timer
+    ''' is running.
     ''' </summary>
     Dim fwrdOrback, i, j As Integer
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-
+        If Timer2.Enabled Then Exit Sub
         ' The start cell is forced to "s1" with heading 1, so the first step always goes up from
         ' (4,2).
         If Button1.Text = "スタート" Then
@@ -268,8 +270,8 @@ Public Class Form1
 
             ' fwrdOrback holds the current heading. 1, 24 and 33 move up (i - 1); 2, 23 and 34
             ' move down (i + 1); 3, 21 and 32 move right (j + 1); 4, 22 and 31 move left (j - 1).
-            ' A piece runs only if the incoming code is in the group it accepts. 11 is written
-            ' after a "c" piece and is accepted by every group. 5 and 6 end the run.
+            ' A piece runs only if the incoming code is in the group it accepts. A "c" piece keeps
+            ' the heading it was entered with. 5 and 6 end the run.
             Select Case hairetu(i, j)
 
                 Case "s1"
@@ -313,24 +315,23 @@ Public Class Form1
                         fwrdOrback = 6
                     End If
 
-                ' The branch order matters. Code 11 satisfies the first test, so a "c" entered
-                ' straight after another "c" always continues upward.
+                ' A "c" piece goes straight on, so the next piece is entered with the same heading.
                 Case "c"
                     If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
                         USBit.Forward(0)
-                        fwrdOrback = 11
+                        fwrdOrback = 1
                         i = i - 1
                     ElseIf fwrdOrback = 2 Or fwrdOrback = 11 Or fwrdOrback = 23 Or fwrdOrback = 34 Then
                         USBit.Forward(0)
-                        fwrdOrback = 11
+                        fwrdOrback = 2
                         i = i + 1
                     ElseIf fwrdOrback = 3 Or fwrdOrback = 11 Or fwrdOrback = 21 Or fwrdOrback = 32 Then
                         USBit.Forward(0)
-                        fwrdOrback = 11
+                        fwrdOrback = 3
                         j = j + 1
                     ElseIf fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
                         USBit.Forward(0)
-                        fwrdOrback = 11
+                        fwrdOrback = 4
                         j = j - 1
                     Else
                         USBit.Stop(0)
@@ -464,7 +465,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-
+        If Timer1.Enabled Then Exit Sub
         If Button3.Text = "テスト" Then
             Button3.Text = "ストップ"
 
@@ -531,17 +532,17 @@ Public Class Form1
 
                 Case "c"
                     If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
-                        fwrdOrback = 11
+                        fwrdOrback = 1
                         i = i - 1
                     ElseIf fwrdOrback = 2 Or fwrdOrback = 11 Or fwrdOrback = 23 Or fwrdOrback = 34 Then
-                        fwrdOrback = 11
+                        fwrdOrback = 2
                         i = i + 1
 
                     ElseIf fwrdOrback = 3 Or fwrdOrback = 11 Or fwrdOrback = 21 Or fwrdOrback = 32 Then
-                        fwrdOrback = 11
+                        fwrdOrback = 3
                         j = j + 1
                     ElseIf fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
-                        fwrdOrback = 11
+                        fwrdOrback = 4
                         j = j - 1
                     Else
                         fwrdOrback = 12
@@ -663,6 +664,6 @@ Public Class Form1
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         ' help.htm is looked up in the current working directory.
-        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE " & System.IO.Directory.GetCurrentDirectory & "\help.htm", AppWinStyle.NormalFocus)
+        Shell("C:\Program Files\Internet Explorer\IEXPLORE.EXE """ & System.IO.Directory.GetCurrentDirectory & "\help.htm""", AppWinStyle.NormalFocus)
     End Sub
 End Class

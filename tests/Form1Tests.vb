@@ -74,6 +74,16 @@ Public Class Form1Tests
         Drop(f.PictureBox8, f.Box2)
     End Sub
 
+    ' Up from the start, left, and over two crossings off the left edge; a right turn stands above
+    ' the second crossing.
+    Private Sub LayCrossings()
+        f.Button2.PerformClick()
+        Drop(f.PictureBox4, f.Box17)
+        Drop(f.PictureBox1, f.Box16)
+        Drop(f.PictureBox2, f.Box15)
+        Drop(f.PictureBox8, f.Box10)
+    End Sub
+
     <Fact>
     Public Sub StartShowsTheBoardAndClosingReleasesTheUsbBoard()
         Assert.Equal("実験装置", f.Text)
@@ -145,6 +155,8 @@ Public Class Form1Tests
         Drop(f.PictureBox9, f.Box17)
         Drop(f.PictureBox4, f.Box18)
         Assert.Equal("上から4 左に4の所が、間違ってます", Message(AddressOf f.Button3.PerformClick))
+        LayCrossings()
+        Assert.Equal("走りきってます", Message(AddressOf f.Button3.PerformClick))
         f.Button3.PerformClick()
         f.Button3.PerformClick()
         Assert.False(f.Timer2.Enabled)
@@ -159,6 +171,10 @@ Public Class Form1Tests
                      Calls.Select(Function(c) c.Substring(6)))
         Drop(f.PictureBox4, f.Box18)
         Assert.Equal("上から4 左に4の所が、間違ってます", Message(AddressOf f.Button1.PerformClick))
+        LayCrossings()
+        Dim before As Integer = Calls.Length
+        Assert.Equal("走り終わりました", Message(AddressOf f.Button1.PerformClick))
+        Assert.Equal({"Forward(0)", "ForLeft(0)", "Forward(0)", "Forward(0)", "Stop(0)"}, Calls.Skip(before).Select(Function(c) c.Substring(6)))
         f.Button1.PerformClick()
         Assert.Equal("ストップ", f.Button1.Text)
         f.Button1.PerformClick()
