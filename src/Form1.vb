@@ -25,10 +25,6 @@ Public Class Form1
     Private test(5, 5) As String
 
     Const MAX As Integer = 5
-    ''' <summary>
-    ''' PMAX (24) and STP (22) also serve as heading codes in both timer handlers, so changing
-    ''' either value changes which headings the pieces accept.
-    ''' </summary>
     Const PMAX As Integer = 24
     Const STI As Integer = 4
     Const STJ As Integer = 2
@@ -275,7 +271,7 @@ Public Class Form1
             Select Case hairetu(i, j)
 
                 Case "s1"
-                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         USBit.Forward(0)
                         fwrdOrback = 1
                         i = i - 1
@@ -305,7 +301,7 @@ Public Class Form1
                     End If
 
                 Case "s4"
-                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
+                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
                         USBit.Forward(0)
                         fwrdOrback = 4
                         j = j - 1
@@ -317,7 +313,7 @@ Public Class Form1
 
                 ' A "c" piece goes straight on, so the next piece is entered with the same heading.
                 Case "c"
-                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         USBit.Forward(0)
                         fwrdOrback = 1
                         i = i - 1
@@ -329,7 +325,7 @@ Public Class Form1
                         USBit.Forward(0)
                         fwrdOrback = 3
                         j = j + 1
-                    ElseIf fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
+                    ElseIf fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
                         USBit.Forward(0)
                         fwrdOrback = 4
                         j = j - 1
@@ -339,7 +335,7 @@ Public Class Form1
                     End If
 
                 Case "r1"
-                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         USBit.ForRight(0)
                         fwrdOrback = 21
                         j = j + 1
@@ -351,7 +347,7 @@ Public Class Form1
                 Case "r2"
                     If fwrdOrback = 2 Or fwrdOrback = 11 Or fwrdOrback = 23 Or fwrdOrback = 34 Then
                         USBit.ForRight(0)
-                        fwrdOrback = STP
+                        fwrdOrback = 22
                         j = j - 1
                     Else
                         USBit.Stop(0)
@@ -369,9 +365,9 @@ Public Class Form1
                     End If
 
                 Case "r4"
-                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
+                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
                         USBit.ForRight(0)
-                        fwrdOrback = PMAX
+                        fwrdOrback = 24
                         i = i - 1
                     Else
                         USBit.Stop(0)
@@ -379,7 +375,7 @@ Public Class Form1
                     End If
 
                 Case "l1"
-                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         USBit.ForLeft(0)
                         fwrdOrback = 31
                         j = j - 1
@@ -409,7 +405,7 @@ Public Class Form1
                     End If
 
                 Case "l4"
-                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
+                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
                         USBit.ForLeft(0)
                         fwrdOrback = 34
                         i = i + 1
@@ -499,7 +495,7 @@ Public Class Form1
             Select Case test(i, j)
 
                 Case "s1"
-                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         fwrdOrback = 1
                         i = i - 1
                     Else
@@ -523,7 +519,7 @@ Public Class Form1
                     End If
 
                 Case "s4"
-                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
+                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
                         fwrdOrback = 4
                         j = j - 1
                     Else
@@ -531,7 +527,7 @@ Public Class Form1
                     End If
 
                 Case "c"
-                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         fwrdOrback = 1
                         i = i - 1
                     ElseIf fwrdOrback = 2 Or fwrdOrback = 11 Or fwrdOrback = 23 Or fwrdOrback = 34 Then
@@ -541,7 +537,7 @@ Public Class Form1
                     ElseIf fwrdOrback = 3 Or fwrdOrback = 11 Or fwrdOrback = 21 Or fwrdOrback = 32 Then
                         fwrdOrback = 3
                         j = j + 1
-                    ElseIf fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
+                    ElseIf fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
                         fwrdOrback = 4
                         j = j - 1
                     Else
@@ -549,7 +545,7 @@ Public Class Form1
                     End If
 
                 Case "r1"
-                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         fwrdOrback = 21
                         j = j + 1
                     Else
@@ -558,7 +554,7 @@ Public Class Form1
 
                 Case "r2"
                     If fwrdOrback = 2 Or fwrdOrback = 11 Or fwrdOrback = 23 Or fwrdOrback = 34 Then
-                        fwrdOrback = STP
+                        fwrdOrback = 22
                         j = j - 1
                     Else
                         fwrdOrback = 12
@@ -573,15 +569,15 @@ Public Class Form1
                     End If
 
                 Case "r4"
-                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
-                        fwrdOrback = PMAX
+                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
+                        fwrdOrback = 24
                         i = i - 1
                     Else
                         fwrdOrback = 12
                     End If
 
                 Case "l1"
-                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 11 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         fwrdOrback = 31
                         j = j - 1
                     Else
@@ -605,7 +601,7 @@ Public Class Form1
                     End If
 
                 Case "l4"
-                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = STP Or fwrdOrback = 31 Then
+                    If fwrdOrback = 4 Or fwrdOrback = 11 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
                         fwrdOrback = 34
                         i = i + 1
                     Else
@@ -615,13 +611,13 @@ Public Class Form1
                 ' i or j has already been advanced into this empty cell. Each code from 6 to 9
                 ' records the heading so the message can step back to the last filled cell.
                 Case Else
-                    If fwrdOrback = 1 Or fwrdOrback = PMAX Or fwrdOrback = 33 Then
+                    If fwrdOrback = 1 Or fwrdOrback = 24 Or fwrdOrback = 33 Then
                         fwrdOrback = 6
                     ElseIf fwrdOrback = 2 Or fwrdOrback = 23 Or fwrdOrback = 34 Then
                         fwrdOrback = 7
                     ElseIf fwrdOrback = 3 Or fwrdOrback = 21 Or fwrdOrback = 32 Then
                         fwrdOrback = 8
-                    ElseIf fwrdOrback = 4 Or fwrdOrback = STP Or fwrdOrback = 31 Then
+                    ElseIf fwrdOrback = 4 Or fwrdOrback = 22 Or fwrdOrback = 31 Then
                         fwrdOrback = 9
                     Else
                         fwrdOrback = 5
