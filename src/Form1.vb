@@ -74,8 +74,7 @@ Public Class Form1
         Dim f2 As New Form2(Me)
         f2.ms2 = ms1
         f2.ShowDialog()
-        Dim rslt As DialogResult = f2.DialogResult
-        If rslt = DialogResult.OK Then
+        If f2.DialogResult = DialogResult.OK Then
             ms1 = f2.ms2
         End If
         f2.Dispose()
